@@ -1,0 +1,33 @@
+Imports System.Drawing.Text
+
+Public Class Form3
+
+    Private Sub btnUsarFonte_Click(ByVal sender As Object, ByVal e As EventArgs)
+
+    End Sub
+
+    ''' <summary>
+    ''' Runs on every repaint, loading the font file from a fixed path each time.
+    ''' </summary>
+    Private Sub Form3_Paint(ByVal sender As System.Object, _
+                            ByVal e As System.Windows.Forms.PaintEventArgs) _
+                            Handles MyBase.Paint
+
+        Dim i As Integer = 0
+        Dim nome As String = " "
+        Dim pf As New System.Drawing.Text.PrivateFontCollection
+        pf.AddFontFile("c:\dados\pussyfoo.ttf")
+        Dim familias() As System.Drawing.FontFamily = pf.Families
+        i = familias.Length()
+        nome = familias(0).Name
+
+        ' The family is looked up by name inside pf, so the name must match a family in that
+        ' collection.
+        Dim familiaFonte As New FontFamily(nome, pf)
+        Dim drawFont As New Font(familiaFonte, 72, FontStyle.Regular)
+        ' Positions are pixels from the client area's top-left corner, and size 72 is in points.
+        e.Graphics.DrawString("Lanvevio", drawFont, Brushes.Blue, 150, 20)
+        e.Graphics.DrawString("Quase", drawFont, Brushes.Red, 70, 120)
+        e.Graphics.DrawString("Tudo para VB", drawFont, Brushes.Green, 5, 220)
+    End Sub
+End Class
