@@ -2,6 +2,10 @@ Imports System.Drawing.Text
 
 Public Class Form3
 
+    ' The collection of the last paint, disposed at the next one: under libgdiplus, disposing
+    ' the newest collection at once breaks the fonts of Form2's labels.
+    Private pfAnterior As System.Drawing.Text.PrivateFontCollection
+
     Private Sub btnUsarFonte_Click(ByVal sender As Object, ByVal e As EventArgs)
 
     End Sub
@@ -29,5 +33,12 @@ Public Class Form3
         e.Graphics.DrawString("Lanvevio", drawFont, Brushes.Blue, 150, 20)
         e.Graphics.DrawString("Quase", drawFont, Brushes.Red, 70, 120)
         e.Graphics.DrawString("Tudo para VB", drawFont, Brushes.Green, 5, 220)
+        drawFont.Dispose()
+        familiaFonte.Dispose()
+        For Each familia As FontFamily In familias
+            familia.Dispose()
+        Next
+        If pfAnterior IsNot Nothing Then pfAnterior.Dispose()
+        pfAnterior = pf
     End Sub
 End Class

@@ -34,7 +34,13 @@ Public Class FormsTests
         Dim form2 = Global.ListaFontesInstaladas.My.Forms.Form2
         form2.Show()
         form2.Refresh()
+        ' A repaint sets new fonts and disposes the ones it replaces.
+        Dim replaced = {form2.Label1.Font, form2.Label2.Font}
+        form2.Refresh()
         form2.Close()
+        For Each font In replaced
+            Assert.Throws(Of ArgumentException)(Function() font.ToHfont())
+        Next
         Assert.Equal(family, form2.Label1.Font.Name)
         Assert.Equal(28.0F, form2.Label1.Font.SizeInPoints)
         Assert.Equal(family, form2.Label2.Font.Name)
