@@ -17,13 +17,10 @@ Public Class Form3
                             ByVal e As System.Windows.Forms.PaintEventArgs) _
                             Handles MyBase.Paint
 
-        Dim i As Integer = 0
-        Dim nome As String = " "
         Dim pf As New System.Drawing.Text.PrivateFontCollection
         pf.AddFontFile("c:\dados\pussyfoo.ttf")
         Dim familias() As System.Drawing.FontFamily = pf.Families
-        i = familias.Length()
-        nome = familias(0).Name
+        Dim nome As String = familias(0).Name
 
         ' The family is looked up by name inside pf, so the name must match a family in that
         ' collection.
